@@ -405,7 +405,7 @@ Public Class frmScreenShotControl
         If e.KeyCode = Keys.Delete Then
             With sprHis.Sheets(0)
                 If .RowCount = 0 Then Exit Sub
-                Dim ls = clsSpread.GetSelection_RowList(sprHis.Sheets(0))
+                Dim ls = modComSpread.GetSelectionRowList(sprHis.Sheets(0))
                 If ls.Count = 0 Then Exit Sub
                 If Msg($"선택된 항목{If(ls.Count = 1, "", "들")}을 삭제하시겠습니까?", MessageBoxButtons.YesNo, 2, "") = DialogResult.No Then Exit Sub
                 For Each i In ls
