@@ -16,9 +16,15 @@ Public Class SelectedInfoModel : Implements INotifyPropertyChanged
         RaiseEvent PropertyChanged(Me, New PropertyChangedEventArgs(name))
     End Sub
 
+    ' Mono's simple bindings listen for <property>Changed events rather than PropertyChanged.
+    Public Event infoTextChanged As EventHandler
+    Public Event txtChartTextChanged As EventHandler
+
     Private Sub onPpChange()
         onPropertyChanged("infoText")
         onPropertyChanged("txtChartText")
+        RaiseEvent infoTextChanged(Me, EventArgs.Empty)
+        RaiseEvent txtChartTextChanged(Me, EventArgs.Empty)
     End Sub
 
     Private Shared Function SqlStr(value As String) As String
