@@ -115,7 +115,7 @@ Public Class Viewer
 
             pi.page = 0
             ' Three images give 2 pages; printing also stops as soon as the images run out.
-            pi.maxPage = (images.Length \ 2) + 1
+            pi.maxPage = (images.Length + 1) \ 2
 
             ' Starts at -1 because FetchImg increments before reading. The index carries over
             ' between pages.

@@ -13,6 +13,8 @@ Namespace pelnodexModCommon
 
         Private Sub AddControls(parent As Control, collection As StringCollection)
             For Each c As Control In parent.Controls
+                ' Child viewer forms shown inside a panel keep their own layout.
+                If TypeOf c Is Form Then Continue For
                 If c.Name <> "" Then collection.Add(String.Join("|", c.Name, c.Left, c.Top, c.Width, c.Height))
                 AddControls(c, collection)
             Next
