@@ -162,4 +162,310 @@ Public Class MainFormTests
                 f.Close()
             End Sub)
     End Sub
+    Private Shared Function Col(f As frmScreenShotControl, label As String) As Integer
+        Return f.sprHis.Sheets(0).Columns(label).Index
+    End Function
+
+    ''' <summary>The main window, opened full size on the date D with the chart loaded.</summary>
+    Private Shared Function Loaded(chart As String) As frmScreenShotControl
+        Dim f = Main()
+        f.btnView.PerformClick()
+        f.dtiYmd.Value = getDate(D)
+        f.txtChart.Text = chart
+        Key(f.txtChart, Keys.Enter)
+        Return f
+    End Function
+
+    <Fact>
+    Sub J3_TheNumbersFormShowsTheAreaSavesEditsAndDropsThemOnClose()
+        Run(Sub()
+                Dim s = Settings()
+                s.x = 11 : s.y = 12 : s.w = 13 : s.h = 14 : s.Save()
+                Dim f = Main()
+                Dim shown As Integer() = Nothing
+                OnModal(Sub(m)
+                            Dim l = DirectCast(m, frmScreenLocationSetting)
+                            shown = {l.ii_X.Value, l.ii_Y.Value, l.ii_width.Value, l.ii_height.Value}
+                            l.ii_width.Value = 300
+                            l.btnSave.PerformClick()
+                        End Sub,
+                        Sub(m)
+                            DirectCast(m, frmScreenLocationSetting).ii_X.Value = 99
+                            DirectCast(m, frmScreenLocationSetting).btnClose.PerformClick()
+                        End Sub)
+                Mouse(f.btnSet, "MouseUp", 5, 5, MouseButtons.Right)
+                Mouse(f.btnSet, "MouseUp", 5, 5, MouseButtons.Right)
+                Assert.Equal({11, 12, 13, 14}, shown)
+                s = Settings()
+                Assert.Equal({11, 12, 300, 14}, {s.x, s.y, s.w, s.h})
+                f.Close()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Sub J4_TheSavedAreaIsDrawnRedAndHatchedUntilAClickOrEsc()
+        Run(Sub()
+                Dim s = Settings()
+                s.x = 200 : s.y = 100 : s.w = 30 : s.h = 20 : s.Save()
+                Dim f = Main()
+                Dim px As New List(Of Color)
+                OnModal(Sub(v)
+                            v.Refresh()
+                            Pump(100)
+                            Using b As New Bitmap(3, 1), g = Graphics.FromImage(b)
+                                g.CopyFromScreen(202, 110, 0, 0, b.Size)
+                                px.AddRange({b.GetPixel(0, 0), b.GetPixel(1, 0), b.GetPixel(2, 0)})
+                            End Using
+                            Mouse(v, "MouseClick", 5, 5)
+                        End Sub,
+                        Sub(v) Key(v, Keys.Escape),
+                        Reply())
+                f.btnSettingView.PerformClick()
+                f.btnSettingView.PerformClick()
+                ' Hatch lines every 3 pixels from x: 203 is on one, 202 and 204 are not.
+                Assert.Equal({False, True, False}, px.Select(Function(c) c.R = 255 AndAlso c.G = 0))
+                s.w = 0 : s.Save()
+                f.btnSettingView.PerformClick()
+                Assert.Equal("설정을 먼저 해주세요.", Messages.Single)
+                f.Close()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Sub J6_KindsAreListedTypedMovedAndSavedInOrderAlsoPastNine()
+        Run(Sub()
+                Kinds("OCT", "FUNDUS", "VF")
+                Dim f = Main()
+                Dim listed As New List(Of String)
+                OnModal(Sub(k)
+                            Dim ks = DirectCast(k, frmScreenShotKindSetting)
+                            With ks.Spreadsheet.Sheets(0)
+                                Dim c = .Columns("종류이름").Index
+                                For r = 0 To 3
+                                    listed.Add(.Cells(r, c).Value)
+                                Next
+                                For r = 3 To 10
+                                    .Cells(r, c).Value = "K" & r
+                                Next
+                                .SetActiveCell(10, c)
+                                ks.btnUp.PerformClick()
+                                .SetActiveCell(0, c)
+                                ks.btnDown.PerformClick()
+                            End With
+                            ks.btnSave.PerformClick()
+                            ks.btnExit.PerformClick()
+                        End Sub, Reply())
+                f.btnKindSetting.PerformClick()
+                Assert.Equal({"OCT", "FUNDUS", "VF", Nothing}, listed)
+                Assert.Equal("저장되었습니다.", Messages.Single)
+                Dim saved = {"FUNDUS", "OCT", "VF", "K3", "K4", "K5", "K6", "K7", "K8", "K10", "K9"}
+                Assert.Equal(saved, f.cmbKind.Items.Cast(Of Object).Select(Function(i) i.ToString))
+                Assert.Equal(saved, frmScreenShotKindSetting.GetKindList)
+                Kinds("OCT", "FUNDUS", "VF")
+                f.Close()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Sub J7_TheSavedKindIsSelectedAtTheNextStart()
+        Run(Sub()
+                Dim f = Main()
+                csCombo.SelectedValue(f.cmbKind, 0) = "VF"
+                f.btnKindSave.PerformClick()
+                f.Close()
+                Dim g = Main()
+                Assert.Equal("VF", csCombo.SelectedValue(g.cmbKind, 0))
+                g.Close()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Sub J9_TheDaysListsLoadAPatientOnADoubleClickAndFollowTheDate()
+        Run(Sub()
+                Clear("9001")
+                Store("9001", D, "OCT", 10)
+                Dim f = Main()
+                f.dtiYmd.Value = getDate(D)
+                Dim grids = f.uOptoList.Controls(0).Controls.OfType(Of DataGridView).ToArray
+                Dim charts = Function(g As DataGridView) g.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value).ToArray
+                Assert.Equal({"9001", "9002"}, charts(grids(0)))
+                Assert.Equal({"9003"}, charts(grids(1)))
+                [On](grids(1), "CellDoubleClick", New DataGridViewCellEventArgs(0, 0))
+                Assert.StartsWith("차트: 9003(이철수)", f.lblInfo.Text)
+                [On](grids(0), "CellDoubleClick", New DataGridViewCellEventArgs(0, 0))
+                Assert.StartsWith("차트: 9001(홍길동) 성/나이:M/45 유형: 의료급여", f.lblInfo.Text)
+                Assert.Equal(1, f.sprHis.Sheets(0).RowCount)
+                f.dtiYmd.Value = getDate("20250309")
+                Assert.Equal({"9003"}, charts(grids(0)))
+                f.Close()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Sub J10_APatientWrittenIntoSlotOneIsLoadedWithinASecond()
+        Run(Sub()
+                Dim f = Main()
+                CsMemory.SetMappedFile(1, "9002|")
+                Pump(1300)
+                Assert.Equal("", f.lblInfo.Text)
+                CsMemory.SetMappedFile(1, "9001|" & D)
+                Pump(1300)
+                Assert.Equal(D, f.dtiYmd.Value.ToString("yyyyMMdd"))
+                Assert.StartsWith("차트: 9001(홍길동)", f.lblInfo.Text)
+                Assert.Equal("", CsMemory.GetMappedFile(1))
+                f.Close()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Sub J12_ClearingTheImageListAsksFirst()
+        Run(Sub()
+                Dim f = Main()
+                f.icList.Add(Pic(10, 10), True)
+                f.icList.Add(Pic(10, 10), False)
+                OnModal(Reply(DialogResult.No), Reply(DialogResult.Yes))
+                f.btnClearImage.PerformClick()
+                Assert.Equal(2, f.icList.Count)
+                f.btnClearImage.PerformClick()
+                Assert.Equal(0, f.icList.Count)
+                f.Close()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Sub J13_HistoryShowsTheVisitDatesUpToTheDateOrTheSearchedRange()
+        Run(Sub()
+                Clear("9001")
+                Store("9001", "20241220", "OCT", Enumerable.Repeat(10, 40).ToArray)
+                Store("9001", "20250105", "VF", 12)
+                Store("9001", D, "OCT", 13)
+                Store("9001", "20250401", "OCT", 14)
+                Dim f = Loaded("9001")
+                With f.sprHis.Sheets(0)
+                    Assert.Equal(42, .RowCount)
+                    Dim dates = Enumerable.Range(0, 4).Select(Function(r) .Cells(r, Col(f, "일자")).Value).ToArray
+                    Assert.Equal({"2025-03-10", "2025-01-05", "2024-12-20", Nothing}, dates)
+                    ' Images are read for the rows on screen, and for the others as they scroll in.
+                    Assert.IsAssignableFrom(Of Image)(.Cells(0, Col(f, "이미지")).Value)
+                    Assert.Null(.Cells(41, Col(f, "이미지")).Value)
+                    .SetActiveCell(41, 0)
+                    Assert.IsAssignableFrom(Of Image)(.Cells(41, Col(f, "이미지")).Value)
+                    f.dateHsymd.Value = getDate("20250101")
+                    f.dateHeymd.Value = getDate("20250410")
+                    f.btnSearch.PerformClick()
+                    Assert.Equal({"2025-04-01", "2025-03-10", "2025-01-05"}, Enumerable.Range(0, .RowCount).Select(Function(r) .Cells(r, Col(f, "일자")).Value))
+                End With
+                f.Close()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Sub J14_DeletingTheSelectedRowsMarksImagesAndTheEmptiedHeaderDeleted()
+        Run(Sub()
+                Clear("9003")
+                Dim ca = Store("9003", D, "OCT", 10, 11)
+                Dim f = Loaded("9003")
+                f.sprHis.Sheets(0).AddSelection(0, -1, 2, -1)
+                OnModal(Reply(DialogResult.No), Reply(DialogResult.Yes), Reply())
+                Key(f.sprHis, Keys.Delete)
+                Assert.Equal(2, f.sprHis.Sheets(0).RowCount)
+                Key(f.sprHis, Keys.Delete)
+                Assert.Equal({"선택된 항목들을 삭제하시겠습니까?", "선택된 항목들을 삭제하시겠습니까?", "삭제되었습니다."}, Messages)
+                Assert.Equal({"1", "1"}, Rows("SELECT cap_dc FROM cap2025 WHERE cap_caauto = ?1", ca).Select(Function(r) r(0)))
+                Assert.Equal("1", Rows("SELECT ca_dc FROM ca WHERE ca_auto = ?1", ca).Single()(0))
+                Assert.Equal(0, f.sprHis.Sheets(0).RowCount)
+                f.Close()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Sub J15_ChangingTheKindMovesTheImagesAndDropsTheEmptiedHeader()
+        Run(Sub()
+                Clear("9003")
+                Dim oct = Store("9003", D, "OCT", 10, 11)
+                Dim vf = Store("9003", D, "VF", 12)
+                Dim f = Loaded("9003")
+                f.sprHis.Sheets(0).AddSelection(0, -1, 2, -1)
+                OnModal(Sub(dlg)
+                            dlg.Controls.OfType(Of ListBox).Single.SelectedItem = "VF"
+                            dlg.DialogResult = DialogResult.OK
+                        End Sub, Reply())
+                Fire(f.sprHis, "CellClick", f.sprHis, New FarPoint.Win.Spread.CellClickEventArgs(0, Col(f, "종류"), MouseButtons.Right, False))
+                Assert.Equal("변경되었습니다.", Messages.Single)
+                Assert.Equal({vf, vf, vf}, Rows("SELECT cap_caauto FROM cap2025 JOIN ca ON ca_auto = cap_caauto WHERE ca_chart = '9003' AND cap_etc = 'VF'").Select(Function(r) CInt(r(0))))
+                Assert.Equal("1", Rows("SELECT ca_dc FROM ca WHERE ca_auto = ?1", oct).Single()(0))
+                Assert.Equal({"VF", Nothing, Nothing}, Enumerable.Range(0, 3).Select(Function(r) f.sprHis.Sheets(0).Cells(r, Col(f, "종류")).Value))
+                f.Close()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Sub J16_CheckBoxesFollowTheMenuAndTheHeader()
+        Run(Sub()
+                Clear("9003")
+                Store("9003", D, "OCT", 10, 11, 12)
+                Dim f = Loaded("9003")
+                Dim c = Col(f, "C")
+                Dim checks = Function() Enumerable.Range(0, 3).Select(Function(r) CBool(f.sprHis.Sheets(0).Cells(r, c).Value)).ToArray
+                Dim header = New FarPoint.Win.Spread.CellClickEventArgs(-1, c, MouseButtons.Left, True)
+                Fire(f.sprHis, "CellClick", f.sprHis, header)
+                Assert.Equal({True, True, True}, checks())
+                Fire(f.sprHis, "CellClick", f.sprHis, header)
+                Assert.Equal({False, False, False}, checks())
+                f.sprHis.Sheets(0).AddSelection(1, -1, 1, -1)
+                Fire(f.sprHis, "CellClick", f.sprHis, New FarPoint.Win.Spread.CellClickEventArgs(1, Col(f, "일자"), MouseButtons.Right, False))
+                Assert.True(f.cms.Visible)
+                f.Tool선택.PerformClick()
+                Assert.Equal({False, True, False}, checks())
+                f.Tool전체선택.PerformClick()
+                f.Tool취소.PerformClick()
+                Assert.Equal({True, False, True}, checks())
+                f.Tool전체취소.PerformClick()
+                Assert.Equal({False, False, False}, checks())
+                f.cms.Close()
+                f.Close()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Sub J17_DownloadWritesTheCheckedLoadedImagesAndRemembersTheFolder()
+        Run(Sub()
+                Clear("9003")
+                Store("9003", D, "OCT", 10, 11)
+                Dim dir = TempDir()
+                Dim s = Settings()
+                s.Path = dir : s.Save()
+                Dim f = Loaded("9003")
+                f.sprHis.Sheets(0).Cells(1, Col(f, "C")).Value = True
+                Dim auto = CType(f.sprHis.Sheets(0).Cells(1, 0).Tag, CapModel).Auto
+                OnModal(Sub(dlg) dlg.DialogResult = DialogResult.OK, Reply(), Reply())
+                f.btnHistorySave.PerformClick()
+                f.btnHistorySave.PerformClick()
+                Assert.Equal({$"9003_{D}_{auto}.jpg"}, IO.Directory.GetFiles(dir).Select(Function(x) IO.Path.GetFileName(x)))
+                Assert.Equal({"1개 이미지가 저장되었습니다.", "선택된 이미지가 없습니다. 저장할 항목을 체크해주세요."}, Messages)
+                Assert.Equal(dir, Settings().Path)
+                f.Close()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Sub J26_TheWindowTogglesItsSizeMovesByItsTitleAndSavesItsPlaceOnExit()
+        Run(Sub()
+                Dim f = Main()
+                f.btnView.PerformClick()
+                Assert.Equal(New Size(1048, 793), f.Size)
+                f.btnView.PerformClick()
+                Assert.Equal(New Size(234, 61), f.Size)
+                Dim p = f.Location
+                Cursor.Position = p + New Size(20, 10)
+                Mouse(f.lblTitle, "MouseDown", 20, 10)
+                Cursor.Position = p + New Size(70, 40)
+                Mouse(f.lblTitle, "MouseMove", 70, 40)
+                Mouse(f.lblTitle, "MouseUp", 70, 40)
+                Assert.Equal(p + New Size(50, 30), f.Location)
+                f.btnExit.PerformClick()
+                Assert.True(f.IsDisposed)
+                Assert.Equal(p + New Size(50, 30), Settings().location)
+            End Sub)
+    End Sub
 End Class

@@ -38,15 +38,12 @@ Module Ui
         If Seeded Then Return
         BasePath = AppDomain.CurrentDomain.BaseDirectory
         DbConLoad(True)
-        Exec("DROP TABLE IF EXISTS ca, cap2024, cap2025")
-        For Each t In {"wj", "bh", "optometry", "ibwon", "wks"}
-            Exec("DELETE FROM " & t)
-        Next
-        Exec("INSERT INTO wj VALUES ('9001','홍길동','M','19800105'),('9002','김영희','F','19921130'),('9003','이철수','M','20010720')")
-        Exec("INSERT INTO bh VALUES ('9001','20250101','건강보험'),('9001',?1,'의료급여'),('9001','20250401','일반'),('9002',?1,'건강보험'),('9003',?1,'일반')", D)
+        Exec("DELETE FROM optometry WHERE op_ymd IN (?1, '20250309')", D)
+        Exec("REPLACE INTO wj VALUES ('9001','홍길동','M','19800105'),('9002','김영희','F','19921130'),('9003','이철수','M','20010720')")
+        Exec("REPLACE INTO bh VALUES ('9001','20250101','건강보험'),('9001',?1,'의료급여'),('9001','20250401','일반'),('9002',?1,'건강보험'),('9003',?1,'일반')", D)
         Exec("INSERT INTO optometry(op_chart, op_ymd, op_yuhyung) VALUES ('9001',?1,'의료급여'),('9002',?1,'건강보험'),('9003','20250309','일반')", D)
-        Exec("INSERT INTO ibwon VALUES ('9003',?1,'','일반')", D)
-        Exec("INSERT INTO wks VALUES (1,'밝은','안과의원')")
+        Exec("REPLACE INTO ibwon VALUES ('9003',?1,'','일반')", D)
+        Exec("REPLACE INTO wks VALUES (1,'밝은','안과의원')")
         Kinds("OCT", "FUNDUS", "VF")
         TableCreate(myCon, New List(Of cspVarSetup.clsVarSetup.CreateTableRecord) From {
             New cspVarSetup.clsVarSetup.CreateTableRecord(WSREC.DBDir, "ca", "cap"),
