@@ -1,0 +1,66 @@
+''' <summary>The data calls (CaViewModel, SelectedInfoModel) and the rules the jobs rest on.</summary>
+Public Class DataTests
+
+    <Fact>
+    Sub J28_HeadersOfADateWithThePatientAndOfAChartWithMoreConditions()
+        Run(Sub()
+                Clear("9002")
+                Store("9002", D, "FUNDUS", 10)
+                Dim gone = Store("9002", "20250311", "OCT", 10)
+                Dim vm As New CaViewModel
+                vm.CaDelete(gone)
+                Dim one = vm.GetModelCa("S", D).Single(Function(c) c.Chart = "9002")
+                Assert.Equal({"김영희", "F", "32", "FUNDUS"}, {one.Suname, one.Sex, one.Nai, one.Etc})
+                Assert.Equal({"FUNDUS", "OCT"}, vm.GetCaList("9002").Select(Function(c) c.Etc).OrderBy(Function(x) x))
+                Assert.Equal({"FUNDUS"}, vm.GetCaList("9002", "*", " AND ca_dc <> '1'").Select(Function(c) c.Etc))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Sub ImageNumbersAreNotReusedAndAHeaderLivesWhileItHasImages()
+        Run(Sub()
+                Clear("9003")
+                Dim ca = Store("9003", D, "OCT", 10, 11)
+                Dim vm As New CaViewModel(Nothing, "S", "9003", D, "OCT")
+                Dim caps = vm.GetModelsCap(caAuto:=ca)
+                vm.CapDelete(ca, caps.Last.Auto)
+                Assert.Equal(ca, vm.GetCaAuto)
+                Assert.Equal(ca, Store("9003", D, "OCT", 12))
+                Assert.Equal({1, 3}, Rows("SELECT cap_no FROM cap2025 WHERE cap_caauto = ?1 AND cap_dc <> '1' ORDER BY 1", ca).Select(Function(r) CInt(r(0))))
+                vm.CapDelete(ca, caps.First.Auto)
+                vm.CapDelete(ca, vm.GetModelsCap(caAuto:=ca).Single.Auto)
+                ' The emptied header is deleted, so the next save makes a new one.
+                Assert.Equal(0, vm.GetCaAuto)
+                Assert.NotEqual(ca, Store("9003", D, "OCT", 13))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Sub VisitDatesAndRangesSpanTheYearTables()
+        Run(Sub()
+                Clear("9002")
+                Store("9002", "20241220", "OCT", 10)
+                Store("9002", "20250105", "OCT", 10)
+                Store("9002", D, "OCT", 10)
+                Dim vm As New CaViewModel(Nothing, "S", "9002", D, "OCT")
+                Assert.Equal({D, "20250105"}, vm.GetYmds(D, True, Count:=2))
+                Assert.Equal({"20250105", "20241220"}, vm.GetYmds(D, False))
+                ' No cap2023 table: that year is passed over.
+                Assert.Equal({D, "20250105", "20241220"}, vm.GetModelsCap("", "20231201", D).Select(Function(c) c.Ymd))
+                Assert.Equal({"20241220"}, vm.GetModelsCap("", "20241201", "20241231").Select(Function(c) c.Ymd))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Sub ThePatientInfoTakesTheAgeAtTheDateAndNeedsAVisitByThen()
+        Run(Sub()
+                Dim si As New SelectedInfoModel
+                Assert.True(si.SetInfo("9002", "20251129"))
+                Assert.Equal("32", si.Nai)
+                si.SetInfo("9002", "20251130")
+                Assert.Equal("33", si.Nai)
+                Assert.False(si.SetInfo("9002", "20250309"))
+                Assert.Equal("", si.infoText)
+            End Sub)
+    End Sub
+End Class
