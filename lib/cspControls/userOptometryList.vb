@@ -35,7 +35,7 @@ Namespace cspControls
             Return g
         End Function
 
-        ' Optometry records of ymd (today when Nothing; of the chart when given) and the inpatients of ymd.
+        ' Optometry records of ymd (today when Nothing) and the inpatients of ymd.
         Public Sub ListLoad(chart As String, ymd As String)
             If ymd = "" Then ymd = Now.ToString("yyyyMMdd")
             grdOpto.Rows.Clear()

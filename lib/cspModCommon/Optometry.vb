@@ -3,7 +3,6 @@ Imports cspModCommon.modCommon
 Namespace cspModCommon
     ' One entry of the day's optometry list (table optometry, name from wj).
     Public Class OptometryModel
-        Public auto As Integer
         Public chart As String
         Public suname As String
         Public ymd As String
@@ -11,12 +10,12 @@ Namespace cspModCommon
 
         Public Sub New(dr As DataRow)
             Dim v = Function(c As String) If(dr.Table.Columns.Contains(c), Trim("" & dr(c)), "")
-            auto = Val(v("op_auto")) : chart = v("op_chart") : suname = v("wj_suname") : ymd = v("op_ymd") : yuhyung = v("op_yuhyung")
+            chart = v("op_chart") : suname = v("wj_suname") : ymd = v("op_ymd") : yuhyung = v("op_yuhyung")
         End Sub
     End Class
 
     Public Class OptometryData
-        ' Each filter left Nothing or "" is not applied; eYmd makes ymd..eYmd a range.
+        ' Of one record when opAuto > 0, of one day when ymd is given; the other filters are not applied.
         Public Shared Function GetList(opAuto As Integer, chart As String, ymd As String, eYmd As String,
                                        yuhyung As String, suname As String, sex As String, columns As String) As List(Of OptometryModel)
             Dim sql = $"SELECT {columns} FROM optometry LEFT JOIN wj ON op_chart = wj_chart WHERE 1=1"
@@ -26,12 +25,7 @@ Namespace cspModCommon
                           sql &= $" AND {cond} ?{args.Count}"
                       End Sub
             If opAuto > 0 Then add("op_auto =", opAuto)
-            If chart <> "" Then add("op_chart =", chart)
-            If ymd <> "" Then add(If(eYmd <> "", "op_ymd >=", "op_ymd ="), ymd)
-            If eYmd <> "" Then add("op_ymd <=", eYmd)
-            If yuhyung <> "" Then add("op_yuhyung =", yuhyung)
-            If suname <> "" Then add("wj_suname =", suname)
-            If sex <> "" Then add("wj_sex =", sex)
+            If ymd <> "" Then add("op_ymd =", ymd)
             Dim dt = My_SELECT(myCon, sql & " ORDER BY op_ymd, op_auto", WSREC.DBDir, args.ToArray)
             Return dt.Rows.Cast(Of DataRow).Select(Function(dr) New OptometryModel(dr)).ToList
         End Function

@@ -4,7 +4,6 @@ Namespace cspModCommon
     ' Patients (table wj).
     Public Class clsWj
         Public Structure WjStruct
-            Public chart As String
             Public suName As String
             Public sex As String
             Public birthday As String
@@ -13,10 +12,10 @@ Namespace cspModCommon
         ' The given wj_ columns of the chart; fields not read stay Nothing.
         Public Shared Function GetData(chart As String, columns As String()) As WjStruct
             Dim r As New WjStruct
-            Dim dt = My_SELECT(myCon, $"SELECT wj_chart, {String.Join(", ", columns)} FROM wj WHERE wj_chart = ?1", WSREC.DBDir, chart)
+            Dim dt = My_SELECT(myCon, $"SELECT {String.Join(", ", columns)} FROM wj WHERE wj_chart = ?1", WSREC.DBDir, chart)
             If dt.Rows.Count > 0 Then
                 Dim v = Function(c As String) If(dt.Columns.Contains(c), Trim("" & dt.Rows(0)(c)), Nothing)
-                r.chart = v("wj_chart") : r.suName = v("wj_suname") : r.sex = v("wj_sex") : r.birthday = v("wj_birthday")
+                r.suName = v("wj_suname") : r.sex = v("wj_sex") : r.birthday = v("wj_birthday")
             End If
             Return r
         End Function

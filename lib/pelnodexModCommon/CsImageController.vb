@@ -3,6 +3,7 @@ Imports System.Drawing.Imaging
 
 Namespace pelnodexModCommon
     ' Keeps a copy of one image and hands it out turned by quarter turns and scaled to a percent.
+    ' The image handed out stays the controller's: it is disposed by the next GetImage and by Dispose.
     Public Class CsImageController
         Implements IDisposable
 
@@ -12,6 +13,7 @@ Namespace pelnodexModCommon
         End Enum
 
         Private src As Bitmap
+        Private current As Image
         Private scalePct As Integer = 100
         Private turns As Integer = 0 ' clockwise quarter turns, 0..3
 
@@ -27,8 +29,9 @@ Namespace pelnodexModCommon
             turns = (turns + If(direction = Rotate.Right, 1, 3)) Mod 4
         End Sub
 
-        ' A new bitmap each call: the original turned, then scaled.
+        ' The original turned, then scaled.
         Public Function GetImage() As Image
+            If current IsNot Nothing Then current.Dispose()
             Using turned As New Bitmap(src)
                 turned.RotateFlip(CType(Choose(turns + 1, RotateFlipType.RotateNoneFlipNone, RotateFlipType.Rotate90FlipNone,
                                                RotateFlipType.Rotate180FlipNone, RotateFlipType.Rotate270FlipNone), RotateFlipType))
@@ -40,6 +43,7 @@ Namespace pelnodexModCommon
                     g.PixelOffsetMode = PixelOffsetMode.HighQuality
                     g.DrawImage(turned, 0, 0, w, h)
                 End Using
+                current = bm
                 Return bm
             End Using
         End Function
@@ -53,15 +57,15 @@ Namespace pelnodexModCommon
                     Case ".png" : fmt = ImageFormat.Png
                     Case ".bmp" : fmt = ImageFormat.Bmp
                 End Select
-                Using img As Image = GetImage()
-                    img.Save(dlg.FileName, fmt)
-                End Using
+                GetImage().Save(dlg.FileName, fmt)
             End Using
         End Sub
 
         Public Sub Dispose() Implements IDisposable.Dispose
             If src IsNot Nothing Then src.Dispose()
+            If current IsNot Nothing Then current.Dispose()
             src = Nothing
+            current = Nothing
         End Sub
     End Class
 End Namespace

@@ -3,10 +3,9 @@ Imports cspModCommon.modCommon
 Namespace pelnodexModCommon
     ' Coded lists in table baselist, one list per bl_gubun.
     Public Class clsBaseList
-        ' The given columns of the list's rows (of one code when code is given).
+        ' The given columns of the list's rows.
         Public Shared Function Get_DataTable(gubun As String, code As String, columns As String()) As DataTable
-            Return My_SELECT(myCon, $"SELECT {String.Join(", ", columns)} FROM baselist WHERE bl_gubun = ?1" &
-                             If(code <> "", " AND bl_code = ?2", ""), WSREC.DBDir, gubun, code)
+            Return My_SELECT(myCon, $"SELECT {String.Join(", ", columns)} FROM baselist WHERE bl_gubun = ?1", WSREC.DBDir, gubun)
         End Function
 
         ' bl_myung holds the position zero-padded, so it sorts as text in numeric order.

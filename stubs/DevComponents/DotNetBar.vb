@@ -8,7 +8,7 @@ Namespace DevComponents.DotNetBar
     Public Enum eShortcut : F2 : AltDown : End Enum
     Public Enum eStyleBorderType : Solid : End Enum
     Public Enum eBorderType : SingleLine : End Enum
-    Public Enum eSymbolSet : Awesome : Material : End Enum
+    Public Enum eSymbolSet : Material : End Enum
 
     ' A colour given by a scheme part (styling only).
     Public Class ColorPart

@@ -1,15 +1,9 @@
 ' Stand-in for DevExpress (DevExpress.XtraEditors.SimpleButton, DevExpress.Utils.Svg.SvgImage).
 Namespace DevExpress.Utils.Svg
 
-    ' Kept as bytes only; built from a .resx file reference through the Stream constructor.
+    ' Built from a .resx file reference through the Stream constructor; the picture is not kept (not drawn).
     Public Class SvgImage
-        Private ReadOnly _bytes As Byte()
-
         Public Sub New(stream As IO.Stream)
-            Using ms As New IO.MemoryStream()
-                stream.CopyTo(ms)
-                _bytes = ms.ToArray()
-            End Using
         End Sub
     End Class
 

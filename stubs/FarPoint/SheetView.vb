@@ -164,9 +164,6 @@ Namespace FarPoint.Win.Spread
                 Return mSheet.GetCell(row, column)
             End Get
         End Property
-        Public Function [Get](row As Integer, column As Integer) As Cell
-            Return mSheet.GetCell(row, column)
-        End Function
     End Class
 
     Public Class Column

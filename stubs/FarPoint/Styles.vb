@@ -27,7 +27,6 @@ Namespace FarPoint.Win.Spread
         General
         Top
         Center
-        Bottom
     End Enum
     Public Enum LegacyBehaviors
         None
