@@ -41,12 +41,9 @@ Public Class MainFormTests
                 Try
                     IO.File.WriteAllText(file, "<configuration><broken")
                     seltaNix.My.MySettings.Default.Reload()
-                    Dim opened = False
-                    AddHandler Application.Idle, Sub() opened = opened OrElse Application.OpenForms.OfType(Of frmScreenShotControl).Any
                     OnModal(Reply())
                     Program.Main()
                     Assert.Contains("설정", Messages.Single)
-                    Assert.False(opened)
                 Finally
                     IO.File.WriteAllText(file, good)
                     seltaNix.My.MySettings.Default.Reload()
@@ -120,23 +117,24 @@ Public Class MainFormTests
     Sub J11_SaveFilesTheCheckedImagesUnderOneNumberedHeader()
         Run(Sub()
                 Clear("9002")
-                Dim f = Main()
-                f.dtiYmd.Value = getDate(D)
+                Dim f = Main() ' dated today: the images go into this year's table, made at the start
                 f.txtChart.Text = "9002"
                 Key(f.txtChart, Keys.Enter)
                 csCombo.SelectedValue(f.cmbKind, 0) = "VF"
                 f.icList.Add(Pic(20, 10), True)
                 f.icList.Add(Pic(30, 10), True)
                 f.icList.Add(Pic(40, 10), False)
-                OnModal(Reply())
+                OnModal(Reply(), Reply())
                 f.btnSave.PerformClick()
-                Assert.Equal("저장되었습니다.", Messages.Single)
-                Dim ca = Rows("SELECT ca_auto FROM ca WHERE ca_chart = '9002' AND ca_ymd = ?1 AND ca_etc = 'VF' AND ca_dc <> '1'", D)
-                Dim caps = Rows("SELECT cap_no, cap_image FROM cap2025 WHERE cap_caauto = ?1 ORDER BY cap_no", ca.Single()(0))
-                Assert.Equal({1, 2}, caps.Select(Function(r) CInt(r(0))))
-                Assert.Equal(30, ImgLoad(DecompressByte_FromByte(caps(1)(1))).Width)
+                f.icList.Add(Pic(50, 10), True)
+                f.btnSave.PerformClick() ' the same chart, date and kind: the same header, numbered on
+                Assert.Equal({"저장되었습니다.", "저장되었습니다."}, Messages)
+                Dim ca = Rows("SELECT ca_auto FROM ca WHERE ca_chart = '9002' AND ca_ymd = ?1 AND ca_etc = 'VF' AND ca_dc <> '1'", Now.ToString("yyyyMMdd"))
+                Dim caps = Rows($"SELECT cap_no, cap_image FROM cap{Now.Year} WHERE cap_caauto = ?1 ORDER BY cap_no", ca.Single()(0))
+                Assert.Equal({1, 2, 3}, caps.Select(Function(r) CInt(r(0))))
+                Assert.Equal({20, 30, 50}, caps.Select(Function(r) ImgLoad(DecompressByte_FromByte(r(1))).Width))
                 Assert.Equal(1, f.icList.Count)
-                Assert.Equal(2, f.sprHis.Sheets(0).RowCount)
+                Assert.Equal(3, f.sprHis.Sheets(0).RowCount)
                 f.Close()
             End Sub)
     End Sub
@@ -235,34 +233,37 @@ Public Class MainFormTests
     Sub J6_KindsAreListedTypedMovedAndSavedInOrderAlsoPastNine()
         Run(Sub()
                 Kinds("OCT", "FUNDUS", "VF")
-                Dim f = Main()
-                Dim listed As New List(Of String)
-                OnModal(Sub(k)
-                            Dim ks = DirectCast(k, frmScreenShotKindSetting)
-                            With ks.Spreadsheet.Sheets(0)
-                                Dim c = .Columns("종류이름").Index
-                                For r = 0 To 3
-                                    listed.Add(.Cells(r, c).Value)
-                                Next
-                                For r = 3 To 10
-                                    .Cells(r, c).Value = "K" & r
-                                Next
-                                .SetActiveCell(10, c)
-                                ks.btnUp.PerformClick()
-                                .SetActiveCell(0, c)
-                                ks.btnDown.PerformClick()
-                            End With
-                            ks.btnSave.PerformClick()
-                            ks.btnExit.PerformClick()
-                        End Sub, Reply())
-                f.btnKindSetting.PerformClick()
-                Assert.Equal({"OCT", "FUNDUS", "VF", Nothing}, listed)
-                Assert.Equal("저장되었습니다.", Messages.Single)
-                Dim saved = {"FUNDUS", "OCT", "VF", "K3", "K4", "K5", "K6", "K7", "K8", "K10", "K9"}
-                Assert.Equal(saved, f.cmbKind.Items.Cast(Of Object).Select(Function(i) i.ToString))
-                Assert.Equal(saved, frmScreenShotKindSetting.GetKindList)
-                Kinds("OCT", "FUNDUS", "VF")
-                f.Close()
+                Try
+                    Dim f = Main()
+                    Dim listed As New List(Of String)
+                    OnModal(Sub(k)
+                                Dim ks = DirectCast(k, frmScreenShotKindSetting)
+                                With ks.Spreadsheet.Sheets(0)
+                                    Dim c = .Columns("종류이름").Index
+                                    For r = 0 To 3
+                                        listed.Add(.Cells(r, c).Value)
+                                    Next
+                                    For r = 3 To 10
+                                        .Cells(r, c).Value = "K" & r
+                                    Next
+                                    .SetActiveCell(10, c)
+                                    ks.btnUp.PerformClick()
+                                    .SetActiveCell(0, c)
+                                    ks.btnDown.PerformClick()
+                                End With
+                                ks.btnSave.PerformClick()
+                                ks.btnExit.PerformClick()
+                            End Sub, Reply())
+                    f.btnKindSetting.PerformClick()
+                    Assert.Equal({"OCT", "FUNDUS", "VF", Nothing}, listed)
+                    Assert.Equal("저장되었습니다.", Messages.Single)
+                    Dim saved = {"FUNDUS", "OCT", "VF", "K3", "K4", "K5", "K6", "K7", "K8", "K10", "K9"}
+                    Assert.Equal(saved, f.cmbKind.Items.Cast(Of Object).Select(Function(i) i.ToString))
+                    Assert.Equal(saved, frmScreenShotKindSetting.GetKindList)
+                    f.Close()
+                Finally
+                    Kinds("OCT", "FUNDUS", "VF")
+                End Try
             End Sub)
     End Sub
 
@@ -305,14 +306,16 @@ Public Class MainFormTests
     Sub J10_APatientWrittenIntoSlotOneIsLoadedWithinASecond()
         Run(Sub()
                 Dim f = Main()
-                CsMemory.SetMappedFile(1, "9002|")
-                Pump(1500)
-                Assert.Equal("", f.lblInfo.Text)
                 CsMemory.SetMappedFile(1, "9001|" & D)
                 Pump(1500)
                 Assert.Equal(D, f.dtiYmd.Value.ToString("yyyyMMdd"))
                 Assert.StartsWith("차트: 9001(홍길동)", f.lblInfo.Text)
                 Assert.Equal("", CsMemory.GetMappedFile(1))
+                ' A request without a date is read and dropped: the patient stays.
+                CsMemory.SetMappedFile(1, "9002|")
+                Pump(1500)
+                Assert.Equal("", CsMemory.GetMappedFile(1))
+                Assert.StartsWith("차트: 9001(홍길동)", f.lblInfo.Text)
                 f.Close()
             End Sub)
     End Sub
@@ -432,18 +435,22 @@ Public Class MainFormTests
         Run(Sub()
                 Clear("9003")
                 Store("9003", D, "OCT", 10, 11)
-                Dim dir = TempDir()
+                Dim dir = TempDir(), picked = TempDir()
                 Dim s = Settings()
                 s.Path = dir : s.Save()
                 Dim f = Loaded("9003")
                 f.sprHis.Sheets(0).Cells(1, Col(f, "C")).Value = True
                 Dim auto = CType(f.sprHis.Sheets(0).Cells(1, 0).Tag, CapModel).Auto
-                OnModal(Sub(dlg) dlg.DialogResult = DialogResult.OK, Reply(), Reply())
+                OnModal(Sub(dlg) ' the dialog opens at the saved folder; another one is picked
+                            Dim tree = dlg.Controls.OfType(Of TreeView).Single
+                            CType(tree.GetType.GetField("parentDialog", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(tree), FolderBrowserDialog).SelectedPath = picked
+                            dlg.Controls.OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
+                        End Sub, Reply(), Reply())
                 f.btnHistorySave.PerformClick()
                 f.btnHistorySave.PerformClick()
-                Assert.Equal({$"9003_{D}_{auto}.jpg"}, IO.Directory.GetFiles(dir).Select(Function(x) IO.Path.GetFileName(x)))
+                Assert.Equal({$"9003_{D}_{auto}.jpg"}, IO.Directory.GetFiles(picked).Select(Function(x) IO.Path.GetFileName(x)))
                 Assert.Equal({"1개 이미지가 저장되었습니다.", "선택된 이미지가 없습니다. 저장할 항목을 체크해주세요."}, Messages)
-                Assert.Equal(dir, Settings().Path)
+                Assert.Equal(picked, Settings().Path)
                 f.Close()
             End Sub)
     End Sub

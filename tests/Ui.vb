@@ -24,6 +24,11 @@ Module Ui
                                     test()
                                 Catch ex As Exception
                                     err = ExceptionDispatchInfo.Capture(ex)
+                                Finally
+                                    ' What a failed test left open must not meet the next test.
+                                    For Each f In Application.OpenForms.Cast(Of Form).ToArray
+                                        f.Dispose()
+                                    Next
                                 End Try
                             End Sub)
         t.SetApartmentState(ApartmentState.STA)
@@ -45,8 +50,9 @@ Module Ui
         Exec("REPLACE INTO ibwon VALUES ('9003',?1,'','일반')", D)
         Exec("REPLACE INTO wks VALUES (1,'밝은','안과의원')")
         Kinds("OCT", "FUNDUS", "VF")
+        ' The program's start creates ca and this year's table; past years' tables hold older data.
+        Main().Close()
         TableCreate(myCon, New List(Of cspVarSetup.clsVarSetup.CreateTableRecord) From {
-            New cspVarSetup.clsVarSetup.CreateTableRecord(WSREC.DBDir, "ca", "cap"),
             New cspVarSetup.clsVarSetup.CreateTableRecord(WSREC.DBDir, "cap2024", "cap"),
             New cspVarSetup.clsVarSetup.CreateTableRecord(WSREC.DBDir, "cap2025", "cap")})
         Seeded = True

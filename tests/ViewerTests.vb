@@ -66,21 +66,22 @@ Public Class ViewerTests
     <Fact>
     Sub J19_ButtonsWheelTypedScaleTurnAndDragZoomTurnAndPanThePicture()
         Run(Sub()
-                Dim f = Shown(New frmImageViewer(Pic(200, 100), 1))
+                Dim f = Shown(New frmImageViewer(Pic(500, 400), 1))
                 f.btnScaleUp.PerformClick()
-                Assert.Equal(220, f.pic.Image.Width)
+                Assert.Equal(550, f.pic.Image.Width)
                 f.btnScaleDown.PerformClick()
                 [On](f.pic, "MouseWheel", New MouseEventArgs(MouseButtons.None, 0, 0, 0, 120))
-                Assert.Equal(210, f.pic.Image.Width)
+                Assert.Equal(525, f.pic.Image.Width)
                 f.iiScale.Value = 50
                 Key(f.iiScale, Keys.Enter)
-                Assert.Equal(New Size(100, 50), f.pic.Image.Size)
+                Assert.Equal(New Size(250, 200), f.pic.Image.Size)
                 f.btnRight.PerformClick()
-                Assert.Equal(New Size(50, 100), f.pic.Image.Size)
+                Assert.Equal(New Size(200, 250), f.pic.Image.Size)
                 f.btnLeft.PerformClick()
-                Assert.Equal(New Size(100, 50), f.pic.Image.Size)
+                Assert.Equal(New Size(250, 200), f.pic.Image.Size)
                 f.iiScale.Value = 300
                 Key(f.iiScale, Keys.Enter)
+                ' 1500x1200 is larger than the screen, so the picture outgrows pnl whenever the layout happens.
                 Assert.True(f.pic.Width > f.pnl.ClientSize.Width AndAlso f.pic.Height > f.pnl.ClientSize.Height)
                 Mouse(f.pic, "MouseDown", 100, 100)
                 Mouse(f.pic, "MouseMove", 70, 80)
@@ -220,21 +221,31 @@ Public Class ViewerTests
             End Sub)
     End Sub
 
-    ''' <summary>Prints through the viewer's 출력 and returns the page count of the PDF that CUPS-PDF writes.</summary>
-    Private Shared Function PrintedPages(n As Integer) As Integer
+    ''' <summary>
+    ''' Prints through the viewer's 출력. Returns the page count of the PDF that CUPS-PDF writes (into ~/PDF,
+    ''' which its first job makes) and whether its first page has ink above the first image.
+    ''' </summary>
+    Private Shared Function Printed(viewer As Viewer) As (Pages As Integer, Header As Boolean)
         Dim pdfs = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
-        Dim before = IO.Directory.GetFiles(pdfs).ToDictionary(Function(x) x, Function(x) IO.File.GetLastWriteTimeUtc(x))
-        Dim imgs = Enumerable.Range(1, n).Select(Function(i) CType(Pic(300, 200), Image)).ToArray
-        Assert.True(New Viewer(imgs, 0, Nothing, Chart, D, "OCT").Show())
+        Dim before = If(IO.Directory.Exists(pdfs), IO.Directory.GetFiles(pdfs), {}).ToDictionary(Function(x) x, Function(x) IO.File.GetLastWriteTimeUtc(x))
+        Assert.True(viewer.Show())
         Dim v = OpenViewer()
         OnModal(Reply(DialogResult.Yes))
         v.btnPrint.PerformClick()
         v.Close()
         For i = 1 To 100
             Pump(200)
+            If Not IO.Directory.Exists(pdfs) Then Continue For
             Dim pdf = IO.Directory.GetFiles(pdfs, "*.pdf").FirstOrDefault(Function(x) Not before.ContainsKey(x) OrElse IO.File.GetLastWriteTimeUtc(x) <> before(x))
             Dim body = If(pdf Is Nothing, "", IO.File.ReadAllText(pdf))
-            If body.Contains("%%EOF") Then Return CInt(Text.RegularExpressions.Regex.Match(body, "/Count (\d+)").Groups(1).Value)
+            If Not body.Contains("%%EOF") Then Continue For
+            ' The first page at 50 dpi: the first image starts 0.7 inch (35 pixels) down.
+            Dim png = IO.Path.Combine(TempDir(), "page")
+            Process.Start(New ProcessStartInfo("pdftoppm", $"-png -r 50 -f 1 -l 1 -singlefile ""{pdf}"" ""{png}""") With {.UseShellExecute = False}).WaitForExit()
+            Using page As New Bitmap(png & ".png")
+                Dim ink = Enumerable.Range(0, 30).Any(Function(y) Enumerable.Range(0, page.Width).Any(Function(x) page.GetPixel(x, y).GetBrightness < 0.5))
+                Return (CInt(Text.RegularExpressions.Regex.Match(body, "/Count (\d+)").Groups(1).Value), ink)
+            End Using
         Next
         Throw New TimeoutException("no PDF in " & pdfs)
     End Function
@@ -243,8 +254,10 @@ Public Class ViewerTests
     Sub J24_PrintPutsTwoImagesAPageUnderThePatientHeader()
         Run(Sub()
                 Patient()
-                Assert.Equal(2, PrintedPages(3))
-                Assert.Equal(1, PrintedPages(2))
+                Dim imgs = Function(n As Integer) Enumerable.Range(1, n).Select(Function(i) CType(Pic(300, 200), Image)).ToArray
+                Assert.Equal((2, True), Printed(New Viewer(imgs(3), 0, Nothing, Chart, D, "OCT")))
+                ' Opened with a chart but no date, as the history opens it: no header.
+                Assert.Equal((1, False), Printed(New Viewer(imgs(2), Chart)))
             End Sub)
     End Sub
 
