@@ -231,7 +231,7 @@ Public Class CaViewModel
             Case 1
                 Columns = " cap_image "
             Case Else
-                Columns = " cap_auto, cap_caauto, cap_chart, cap_ymd, cap_etc "
+                Columns = " cap_auto, cap_caauto, cap_chart, cap_ymd, cap_etc, cap_no "
         End Select
 
         ' The loop runs at least once and visits one year table per year from Ymd to eYmd. For
@@ -281,7 +281,7 @@ AND ca_dc <> '1' "
 
         Loop While curDate.ToString("yyyy") <= endDate.ToString("yyyy")
         ' Newest date first, then kind, then image number.
-        Return list.OrderByDescending(Function(cap) cap.Ymd).ThenBy(Function(cap) cap.Etc).ThenBy(Function(cap) cap.no).ToList
+        Return list.OrderByDescending(Function(cap) cap.Ymd).ThenBy(Function(cap) cap.Etc).ThenBy(Function(cap) Val(cap.no)).ToList
 
     End Function
 

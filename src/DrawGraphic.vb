@@ -30,6 +30,7 @@ Public Class DrawGraphic
 
     Public Sub New(ByVal drawControl As Control)
         Dim initGraphics = Sub()
+                               img.Surface?.Dispose()
                                img.Surface = drawControl.CreateGraphics()
                                img.Surface.SmoothingMode = SmoothingMode.AntiAlias
                            End Sub

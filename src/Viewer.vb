@@ -191,9 +191,11 @@ Public Class Viewer
                 Dim x = If(((i Mod 2) = 0), 70, imgH + 70)
                 Dim y = imgH - 30
 
-                e.Graphics.DrawString(tag, New Font("돋움", 12, FontStyle.Bold), Brushes.Black, New PointF(0, x - 20))
-                e.Graphics.DrawImage(img, 0, x, imgW, y)
-                e.Graphics.DrawRectangle(New Pen(Color.Black, 1), 0, x, imgW, y)
+                Using fnt As New Font("돋움", 12, FontStyle.Bold), pen As New Pen(Color.Black, 1)
+                    e.Graphics.DrawString(tag, fnt, Brushes.Black, New PointF(0, x - 20))
+                    e.Graphics.DrawImage(img, 0, x, imgW, y)
+                    e.Graphics.DrawRectangle(pen, 0, x, imgW, y)
+                End Using
             Next
 
             e.HasMorePages = (pi.page < pi.maxPage)

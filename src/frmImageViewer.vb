@@ -236,7 +236,7 @@ Public Class frmImageViewer
 		End If
 		If print Is Nothing Then
 			Dim img As Image = imageController.GetImage
-			img.Tag = images(0).Tag
+			img.Tag = images(arrIndex).Tag
 			print = New Viewer.Print(New Image() {img}, chart, ymd, code)
 		End If
 		print.Print2()

@@ -87,6 +87,7 @@ Public Class frmScreenShot
         End If
 
         g.CopyFromScreen(p.X, p.Y, 0, 0, New Size(ms.w, ms.h), CopyPixelOperation.SourceCopy)
+        g.Dispose()
 
         RaiseEvent onScreenShot(bmp)
 
@@ -107,6 +108,7 @@ Public Class frmScreenShot
             For x As Integer = ms.x To ms.x + ms.w Step 3
                 e.Graphics.DrawLine(pen, x, ms.y, x, ms.y + ms.h)
             Next
+            pen.Dispose()
 
         End If
 

@@ -242,6 +242,7 @@ Public Class frmScreenShotControl
     Private Sub btnKindSetting_Click(sender As Object, e As EventArgs) Handles btnKindSetting.Click
         Dim f As New frmScreenShotKindSetting
         f.ShowDialog()
+        f.Dispose()
         KindComboSet()
     End Sub
 
@@ -531,8 +532,8 @@ Public Class frmScreenShotControl
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
 
         Dim values As String = CsMemory.GetMappedFile(1)
-        ChartLoadByData(values)
         CsMemory.SetMappedFile(1, "")
+        ChartLoadByData(values)
     End Sub
     Private Sub ChartLoadByData(values As String)
         ' Only a value with exactly two parts, both non-blank after trimming, loads anything.
