@@ -1,5 +1,4 @@
 Imports System.Drawing.Drawing2D
-Imports System.Windows.Forms
 
 ''' <summary>
 ''' Hooks the mouse and paint events of the given control to drag a dotted selection rectangle, and

@@ -1,7 +1,3 @@
-Imports pelnodexModCommon.CsScreen.Dock
-Imports pelnodexModCommon.clsWj
-Imports pelnodexModCommon.modCommon
-
 Public Class Viewer
     Public ReadOnly imgs() As Image
 

@@ -1,10 +1,6 @@
 ''' <summary>
 ''' 여러 이미지를 경량화 된 형태로 표시해주는 뷰어
 ''' </summary>
-
-Imports System.Xml.Serialization
-Imports DevExpress.Utils.Extensions
-
 Public Class frmImageViewer_MDI
 
     Private WithEvents pDoc As Printing.PrintDocument

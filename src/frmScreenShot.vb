@@ -1,8 +1,4 @@
-Imports System
-Imports System.Drawing
 Imports System.Drawing.Imaging
-Imports System.Runtime.InteropServices
-Imports System.Windows.Forms
 Public Class frmScreenShot
     Public Event onScreenShot(ByVal image As Bitmap)
 

@@ -2,7 +2,6 @@ Imports cspModCommon.clsWj
 Imports cspModCommon.modCommon
 Imports cspModCommon
 Imports cspModComSpread
-Imports System.Runtime.InteropServices
 
 Public Class frmScreenShotControl
     Friend mUsrR As cspVarSetup.clsVarSetup.userRecord

@@ -1,5 +1,3 @@
-Imports System.Runtime.InteropServices
-
 Module modUserLayOut
     ''' <summary>
     ''' Sending 0 stops the window from repainting and sending 1 allows it again.
