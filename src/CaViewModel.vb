@@ -57,9 +57,8 @@ Public Class CaViewModel
 
         Dim dt As DataTable = My_SELECT(myCon, sql, WSREC.DBDir)
 
-        Dim ret As Integer = 0
         ' 0 means no live header exists. Only the first row is used.
-        ret = If(dt.Rows.Count > 0, dt.Rows(0)("ca_auto"), 0)
+        Dim ret As Integer = If(dt.Rows.Count > 0, dt.Rows(0)("ca_auto"), 0)
 
         dt.Dispose()
         Return ret
@@ -178,7 +177,7 @@ Public Class CaViewModel
         Return list
     End Function
 
-    Public Function GetYmds(Ymd As String, inCludingYmd As Boolean,
+    Public Function GetYmds(Ymd As String, includingYmd As Boolean,
                             Optional Chart As String = "", Optional Gubun As String = "", Optional Count As Integer = 10) As List(Of String)
         If Chart = "" Then Chart = Me.Chart
         If Gubun = "" Then Gubun = Me.Gubun
@@ -189,7 +188,7 @@ Public Class CaViewModel
         SELECT ca_ymd FROM ca
         WHERE ca_chart = '{SqlStr(Chart)}'
         AND ca_gubun = '{SqlStr(Gubun)}'
-        AND ca_ymd {If(inCludingYmd = True, "<=", "<")} '{SqlStr(Ymd)}'
+        AND ca_ymd {If(includingYmd, "<=", "<")} '{SqlStr(Ymd)}'
         AND ca_dc <> '1' 
         GROUP BY ca_ymd 
         ORDER BY ca_ymd DESC "

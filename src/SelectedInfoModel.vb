@@ -98,7 +98,7 @@ Public Class SelectedInfoModel : Implements INotifyPropertyChanged
         End Set
     End Property
 
-    Private _opAuto As String
+    Private _opAuto As Integer
     Public Property OpAuto As Integer
         Get
             Return _opAuto
