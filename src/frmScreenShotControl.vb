@@ -101,10 +101,7 @@ Public Class frmScreenShotControl
         ' For this message WParam carries the hot key id. It is compared as a string, so id 1
         ' arrives as "1".
         If m.Msg = WM_HOTKEY Then
-            Dim KeyID As IntPtr = m.WParam
-            Dim getValue As String = KeyID.ToString()
-
-            Select Case getValue
+            Select Case m.WParam.ToString()
                 Case "1"
                     btnScreenShot.PerformClick()
                 Case Else
@@ -155,9 +152,7 @@ Public Class frmScreenShotControl
     ''' The image is converted to BMP before compression, so the stored bytes are lossless.
     ''' </summary>
     Private Function ImageToCompressBytes(image As Image) As Byte()
-        Dim bit = Image2Byte(image, Imaging.ImageFormat.Bmp)
-        Dim btZip As Byte() = CompressByte(bit)
-        Return btZip
+        Return CompressByte(Image2Byte(image, Imaging.ImageFormat.Bmp))
     End Function
 
     ''' <summary>
@@ -208,12 +203,11 @@ Public Class frmScreenShotControl
 
     Private Sub btnScreenShot_Click(sender As Object, e As EventArgs) Handles btnScreenShot.Click
         If SettingSaved() Then
-            ' The form is hidden so it does not appear in the capture. Form.Opacity clamps values
-            ' above 1.0, so setting it to 100 below restores full opacity.
+            ' The form is hidden so it does not appear in the capture.
             Opacity = 0
             ScreenShowLoad(frmScreenShot.Gubun.screenShot)
             ReSizeForm(True)
-            Opacity = 100
+            Opacity = 1
         End If
     End Sub
 
@@ -375,7 +369,6 @@ Public Class frmScreenShotControl
         Dim ca_aut As Integer = bsA.GetCaAuto
         ca_aut = bsA.CaInsert(ca_aut, si.Yuhyung)
 
-        icList.GetImageList()
         For Each image In icList.GetImageList
             Dim bytes = ImageToCompressBytes(image)
             bsA.CapInsert(ca_aut, si.Yuhyung, bytes)
@@ -425,8 +418,7 @@ Public Class frmScreenShotControl
         ' Clicking the C header checks every row if any row is unchecked, and otherwise unchecks
         ' them all. An empty sheet is left unchanged.
         If e.ColumnHeader AndAlso e.Button = MouseButtons.Left AndAlso e.Column = sprHis.Sheets(0).Columns("C").Index Then  '컬럼해더에서
-            Dim ys As Boolean = CBool(IsChekBox())
-            ClearSpread(ys)
+            ClearSpread(HasUncheckedRow())
         End If
 
 
@@ -472,9 +464,9 @@ Public Class frmScreenShotControl
         bodyView = View
         If View Then
             uOptoList.ListLoad(Nothing, dtiYmd.Value.ToString("yyyyMMdd"))
-            Size = New Point(1048, 793)
+            Size = New Size(1048, 793)
         Else
-            Size = New Point(234, 61)
+            Size = New Size(234, 61)
         End If
         ResumeLayout()
 
@@ -542,7 +534,7 @@ Public Class frmScreenShotControl
             Dim chart = [get](Of String)(arr, 0)?.Trim
             Dim ymdValue = [get](Of String)(arr, 1)?.Trim
             If chart <> "" AndAlso ymdValue <> "" Then
-                Dim opAuto As Double = OptometryData.GetAutoFromChartAndYmd(chart, ymdValue)
+                Dim opAuto As Integer = OptometryData.GetAutoFromChartAndYmd(chart, ymdValue)
                 ' A new optometry record reloads everything from that record. The same record, or
                 ' no record, only moves the date and reloads the chart's history.
                 If opAuto > 0 AndAlso opAuto <> si.OpAuto Then
@@ -664,7 +656,7 @@ Public Class frmScreenShotControl
     ''' Returns True as soon as one row is unchecked, and False when all are checked or there are no
     ''' rows.
     ''' </summary>
-    Private Function IsChekBox()
+    Private Function HasUncheckedRow() As Boolean
         With sprHis.ActiveSheet
             For i As Integer = 0 To .RowCount - 1
                 Dim bl = .Cells(i, .Columns("C").Index).Value
@@ -684,7 +676,6 @@ Public Class frmScreenShotControl
             Dim ls = .GetSelections
             sprHis.SuspendLayout()
             For Each cmr As FarPoint.Win.Spread.Model.CellRange In ls
-                Dim rs = cmr.Row
                 For r As Integer = cmr.Row To cmr.Row + cmr.RowCount - 1
                     .Cells(r, .Columns("C").Index).Value = bool
                 Next
