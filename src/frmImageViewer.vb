@@ -116,11 +116,9 @@ Public Class frmImageViewer
 		Return imgs.ToArray
 	End Function
 	Private Sub pic_MouseWheel(sender As Object, e As MouseEventArgs) Handles pic.MouseWheel
-		Dim myDelta As Integer = e.Delta
-
-		If myDelta > 0 Then
+		If e.Delta > 0 Then
 			ScaleIdx += 5
-		ElseIf myDelta < 0 Then
+		ElseIf e.Delta < 0 Then
 			ScaleIdx -= 5
 		End If
 
@@ -228,9 +226,8 @@ Public Class frmImageViewer
 		Dim print As Viewer.Print = Nothing
 		If isArray Then
 			Dim imgs() As Image = GetImagesFromSpread()
-			' A nonzero length counts as True. With nothing checked, the current single image is
-			' printed instead.
-			If imgs.Length Then
+			' With nothing checked, the current single image is printed instead.
+			If imgs.Length > 0 Then
 				print = New Viewer.Print(imgs, chart, ymd, code)
 			End If
 		End If
@@ -281,11 +278,9 @@ Public Class frmImageViewer
 		Dim sh As FarPoint.Win.Spread.SheetView = Me.sprImages.Sheets(0)
 		If e.ColumnHeader Then
 			If e.Button = Windows.Forms.MouseButtons.Left AndAlso e.Column = sh.Columns(" ").Index Then
-				' IsChekBox is True when any row is unchecked, so a header click checks every row.
-				' When all are checked it unchecks them. On an empty sheet it returns False and
-				' nothing changes.
-				Dim bool As Boolean = IsChekBox()
-				ClearSpread(bool)
+				' A header click checks every row when any row is unchecked. When all are checked it
+				' unchecks them. On an empty sheet nothing changes.
+				ClearSpread(HasUncheckedRow())
 			End If
 		Else
 			' A left click on an image cell loads that image; any other button opens the list's
@@ -308,12 +303,12 @@ Public Class frmImageViewer
 		mySet.Save()
 		modCommon.Msg("화면위치 및 사이즈가 초기화되었습니다.", MessageBoxButtons.OK, 1, "")
 	End Sub
-	Private Sub ShowMulifulScreen()
+	Private Sub ShowMultipleScreen()
 		If Me.isArray Then
-			frmImageViewer_MDI_Shown()
+			ChildFormsLoad()
 		End If
 	End Sub
-	Private Sub frmImageViewer_MDI_Shown()
+	Private Sub ChildFormsLoad()
 		Dim ct As Integer = 0
 		Dim pagedown As Integer = 0
 		Dim xi As Integer = 0
@@ -353,18 +348,17 @@ Public Class frmImageViewer
 	End Sub
 
 	Private Sub frmImageViewer_Shown(sender As Object, e As EventArgs) Handles Me.Shown
-		ShowMulifulScreen()
+		ShowMultipleScreen()
 	End Sub
 	Private Sub btnMDI_visible_Click(sender As Object, e As EventArgs) Handles btnMDI.Click
 		' When pic is showing, the children are shown and pic is hidden, and the reverse.
 		ChildForm_Visible(Me.pic.Visible)
 	End Sub
 	Private Sub ChildForm_Visible(visible As Boolean)
-		Dim vis As Boolean = visible
-		Me.pic.Visible = Not vis
+		Me.pic.Visible = Not visible
 
 		Me.SuspendLayout()
-		Me.childFormList.ForEach(Sub(frm As frmImageViewer) frm.Visible = vis)
+		Me.childFormList.ForEach(Sub(frm As frmImageViewer) frm.Visible = visible)
 		Me.ResumeLayout()
 		Me.pnl.VerticalScroll.Value = 0
 		Me.pnl.VerticalScroll.Value = 0
@@ -390,7 +384,7 @@ Public Class frmImageViewer
 
 		' All other draw buttons are unchecked, so at most one stays checked.
 		For Each btn In GetCheckButtons()
-			If btn.GetHashCode <> myBtn.GetHashCode Then
+			If btn IsNot myBtn Then
 				btn.Checked = False
 			End If
 		Next
@@ -476,7 +470,7 @@ Public Class frmImageViewer
 			' Each saved file adds one to this, so names within one run do not repeat. A failed
 			' save does not advance it, so the next image tries the same name. A 14-digit value
 			' stays exact in a Double.
-			Dim ymd = Val(DateTime.Now.ToString("yyyyMMddHHmmss"))
+			Dim stamp = Val(DateTime.Now.ToString("yyyyMMddHHmmss"))
 
 			For i As Integer = 0 To sh.RowCount - 1
 				' 체크박스가 체크되어 있는지 확인
@@ -486,13 +480,13 @@ Public Class frmImageViewer
 					If img IsNot Nothing Then
 						Try
 							' 파일 이름 생성
-							Dim fileName As String = $"{chart}_{ymd}.jpg"
+							Dim fileName As String = $"{chart}_{stamp}.jpg"
 
 							Dim savePath = Path.Combine(folderPath, fileName)
 
 							img.Save(savePath, System.Drawing.Imaging.ImageFormat.Jpeg)
 							saveCount += 1
-							ymd += 1
+							stamp += 1
 						Catch ex As Exception
 							failCount += 1
 						End Try
@@ -504,7 +498,7 @@ Public Class frmImageViewer
 				Dim addFailCount = If(failCount > 0, vbCrLf & failCount & "개 이미지 저장 실패", "")
 				Msg($"{saveCount}개 이미지가 저장되었습니다.{addFailCount}", MessageBoxButtons.OK, 1, "")
 			Else
-				Msg($"이미지 저장에 실패했습니다.", MessageBoxButtons.OK, 1, "")
+				Msg("이미지 저장에 실패했습니다.", MessageBoxButtons.OK, 1, "")
 			End If
 
 			' The folder is remembered whenever the dialog is confirmed, even if every save
@@ -521,7 +515,7 @@ Public Class frmImageViewer
 		Next
 	End Sub
 
-	Private Function IsChekBox()
+	Private Function HasUncheckedRow() As Boolean
 		Dim sh As FarPoint.Win.Spread.SheetView = Me.sprImages.ActiveSheet
 
 		For i As Integer = 0 To sh.RowCount - 1
