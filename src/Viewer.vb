@@ -5,7 +5,7 @@ Public Class Viewer
     Public parentForm As Form
 
     Public chart As String
-    Public _ymd As String
+    Public ymd As String
     Public code As String
 
     Public Sub New(ParamArray imgs() As Image)
@@ -30,7 +30,7 @@ Public Class Viewer
         Me.parentForm = parentForm
 
         Me.chart = chart
-        Me._ymd = ymd
+        Me.ymd = ymd
         Me.code = code
     End Sub
 
@@ -42,9 +42,9 @@ Public Class Viewer
         Dim f As frmImageViewer
 
         If (imgs.Count = 1) Then
-            f = New frmImageViewer(New Bitmap(imgs(0)), index, True, Me.chart, Me._ymd, Me.code)
+            f = New frmImageViewer(New Bitmap(imgs(0)), index, True, Me.chart, Me.ymd, Me.code)
         Else
-            f = New frmImageViewer(Copy_ImageArray(Me.imgs), Me.chart, Me._ymd, Me.code)
+            f = New frmImageViewer(Copy_ImageArray(Me.imgs), Me.chart, Me.ymd, Me.code)
         End If
 
         ' Moves the viewer to another monitor only when no viewer size has been saved.
@@ -127,7 +127,7 @@ Public Class Viewer
             ' Uses the full page bounds, not the margin area, so each image slot is half the page
             ' height.
             Dim imgH As Int32 = CInt(e.PageBounds.Height / 2)
-            Dim imgW = (e.PageBounds.Width - 1)
+            Dim imgW = e.PageBounds.Width - 1
 
             Dim FetchImg =
                 Function()
@@ -144,7 +144,7 @@ Public Class Viewer
 
                 Dim wj = GetChartInfoModel(chart, Me.ymd)
 
-                Dim Myung$ = WKSREC(Val(1)).Myung1 & WKSREC(Val(1)).Myung2
+                Dim Myung$ = WKSREC(1).Myung1 & WKSREC(1).Myung2
 
                 Dim birthday As String = ""
                 ' This local shadows the field, so the field is read through Me.ymd.
@@ -182,15 +182,14 @@ Public Class Viewer
                 End If
 
                 Dim tag As String = img.Tag
-                ' Here x is the vertical offset and y is the image height. The Tag caption sits 20
-                ' units above each image.
-                Dim x = If(((i Mod 2) = 0), 70, imgH + 70)
-                Dim y = imgH - 30
+                ' The Tag caption sits 20 units above each image.
+                Dim top = If(((i Mod 2) = 0), 70, imgH + 70)
+                Dim height = imgH - 30
 
                 Using fnt As New Font("돋움", 12, FontStyle.Bold), pen As New Pen(Color.Black, 1)
-                    e.Graphics.DrawString(tag, fnt, Brushes.Black, New PointF(0, x - 20))
-                    e.Graphics.DrawImage(img, 0, x, imgW, y)
-                    e.Graphics.DrawRectangle(pen, 0, x, imgW, y)
+                    e.Graphics.DrawString(tag, fnt, Brushes.Black, New PointF(0, top - 20))
+                    e.Graphics.DrawImage(img, 0, top, imgW, height)
+                    e.Graphics.DrawRectangle(pen, 0, top, imgW, height)
                 End Using
             Next
 
