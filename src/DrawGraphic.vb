@@ -25,26 +25,26 @@ Public Class DrawGraphic
     ''' Shared by every instance: red, 1 px, 3 px on and 3 px off.
     ''' </summary>
     Public Shared pen As New Pen(Color.Red, 1) With {.DashStyle = DashStyle.Dot, .DashPattern = New Single() {3, 3}}
-    Public img As SelectionState
+    Public selection As SelectionState
 
     Public Sub New(ByVal drawControl As Control)
         Dim initGraphics = Sub()
-                               img.Surface?.Dispose()
-                               img.Surface = drawControl.CreateGraphics()
-                               img.Surface.SmoothingMode = SmoothingMode.AntiAlias
+                               selection.Surface?.Dispose()
+                               selection.Surface = drawControl.CreateGraphics()
+                               selection.Surface.SmoothingMode = SmoothingMode.AntiAlias
                            End Sub
 
         AddHandler drawControl.MouseDown, AddressOf DrawControl_MouseDown
         AddHandler drawControl.MouseMove, Sub(s As Object, e As MouseEventArgs)
                                               If e.Button <> MouseButtons.Left Then
                                                   drawControl.Refresh()
-                                                  img.Surface.DrawLine(pen, e.X - 100, e.Y, e.X + 100, e.Y)
-                                                  img.Surface.DrawLine(pen, e.X, e.Y - 100, e.X, e.Y + 100)
+                                                  selection.Surface.DrawLine(pen, e.X - 100, e.Y, e.X + 100, e.Y)
+                                                  selection.Surface.DrawLine(pen, e.X, e.Y - 100, e.X, e.Y + 100)
                                                   Return
                                               End If
 
-                                              If e.Button = MouseButtons.Left AndAlso img.point2 <> e.Location Then
-                                                  img.isDrawed = True
+                                              If e.Button = MouseButtons.Left AndAlso selection.point2 <> e.Location Then
+                                                  selection.isDrawed = True
                                               End If
 
                                               ' Turns the anchor and cursor into a top-left origin
@@ -52,36 +52,36 @@ Public Class DrawGraphic
                                               ' e.g. anchor (50,80) and cursor (20,100) give X=20,
                                               ' Y=80, width 30, height 20.
                                               Dim pointMake = Sub()
-                                                                  If img.StartX <= e.X And img.StartY <= e.Y Then
-                                                                      img.X = img.StartX
-                                                                      img.Y = img.StartY
-                                                                      img.width = e.X - img.StartX
-                                                                      img.height = e.Y - img.StartY
-                                                                  ElseIf img.StartX > e.X And img.StartY < e.Y Then
-                                                                      img.X = e.X
-                                                                      img.Y = img.StartY
-                                                                      img.width = img.StartX - e.X
-                                                                      img.height = e.Y - img.Y
-                                                                  ElseIf img.StartX < e.X And img.StartY > e.Y Then
-                                                                      img.X = img.StartX
-                                                                      img.Y = e.Y
-                                                                      img.width = e.X - img.StartX
-                                                                      img.height = img.StartY - e.Y
+                                                                  If selection.StartX <= e.X And selection.StartY <= e.Y Then
+                                                                      selection.X = selection.StartX
+                                                                      selection.Y = selection.StartY
+                                                                      selection.width = e.X - selection.StartX
+                                                                      selection.height = e.Y - selection.StartY
+                                                                  ElseIf selection.StartX > e.X And selection.StartY < e.Y Then
+                                                                      selection.X = e.X
+                                                                      selection.Y = selection.StartY
+                                                                      selection.width = selection.StartX - e.X
+                                                                      selection.height = e.Y - selection.Y
+                                                                  ElseIf selection.StartX < e.X And selection.StartY > e.Y Then
+                                                                      selection.X = selection.StartX
+                                                                      selection.Y = e.Y
+                                                                      selection.width = e.X - selection.StartX
+                                                                      selection.height = selection.StartY - e.Y
                                                                   Else
-                                                                      img.X = e.X
-                                                                      img.Y = e.Y
-                                                                      img.width = img.StartX - e.X
-                                                                      img.height = img.StartY - e.Y
+                                                                      selection.X = e.X
+                                                                      selection.Y = e.Y
+                                                                      selection.width = selection.StartX - e.X
+                                                                      selection.height = selection.StartY - e.Y
                                                                   End If
                                                               End Sub
 
                                               ' The anchor is the first position seen while moving
                                               ' with the left button held, not the mouse-down
                                               ' point.
-                                              If img.isFirst Then
-                                                  img.StartX = e.X
-                                                  img.StartY = e.Y
-                                                  img.isFirst = False
+                                              If selection.isFirst Then
+                                                  selection.StartX = e.X
+                                                  selection.StartY = e.Y
+                                                  selection.isFirst = False
                                               End If
 
                                               pointMake.Invoke()
@@ -90,7 +90,7 @@ Public Class DrawGraphic
                                               ' Refresh wipes the previous rectangle before the
                                               ' new one is drawn.
                                               drawControl.Refresh()
-                                              img.Surface.DrawRectangle(pen, New Rectangle(img.X, img.Y, img.width, img.height))
+                                              selection.Surface.DrawRectangle(pen, New Rectangle(selection.X, selection.Y, selection.width, selection.height))
                                           End Sub
         AddHandler drawControl.MouseUp, AddressOf DrawControl_MouseUp
         ' Surface exists only after the first Paint, so drawing in the mouse handlers needs a
@@ -100,14 +100,14 @@ Public Class DrawGraphic
 
     Private Sub DrawControl_MouseDown(ByVal s As Object, ByVal e As MouseEventArgs)
         ' Clears the previous selection state so the next drag records a fresh anchor.
-        img.isFirst = True
-        img.isDrawed = False
+        selection.isFirst = True
+        selection.isDrawed = False
     End Sub
 
     Private Sub DrawControl_MouseUp(ByVal s As Object, ByVal e As MouseEventArgs)
         ' A click without a held-button move leaves isDrawed False and raises no DrawEnded.
-        If img.isDrawed Then
-            img.Surface.DrawRectangle(pen, New Rectangle(img.X, img.Y, img.width, img.height))
+        If selection.isDrawed Then
+            selection.Surface.DrawRectangle(pen, New Rectangle(selection.X, selection.Y, selection.width, selection.height))
             RaiseEvent DrawEnded()
         End If
     End Sub

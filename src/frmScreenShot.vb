@@ -63,10 +63,10 @@ Public Class frmScreenShot
             ' With this flag set, ScreenShot treats the saved x and y as client coordinates of
             ' this form and converts them to screen coordinates.
             ms.isNewScreenshotSetting = True
-            ms.x = draw.img.X
-            ms.y = draw.img.Y
-            ms.w = draw.img.width
-            ms.h = draw.img.height
+            ms.x = draw.selection.X
+            ms.y = draw.selection.Y
+            ms.w = draw.selection.width
+            ms.h = draw.selection.height
             ms.Save()
             Me.Close()
         End If
@@ -95,8 +95,7 @@ Public Class frmScreenShot
     ''' </summary>
     Private Sub frmScreenShot_Paint(ByVal sender As Object, ByVal e As PaintEventArgs) Handles Me.Paint
         If gu = Gubun.settingView AndAlso ms.w <> 0 Then
-            Dim oldWidth As Single = 1
-            Dim pen As New Pen(Brushes.Red, oldWidth)
+            Dim pen As New Pen(Brushes.Red, 1)
 
             e.Graphics.DrawRectangle(pen, ms.x, ms.y, ms.w, ms.h)
 
