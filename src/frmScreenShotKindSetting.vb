@@ -47,8 +47,7 @@ Public Class frmScreenShotKindSetting
             Dim lists As List(Of String) = GetKindList()
 
 
-            If lists.Count = 0 Then
-            Else
+            If lists.Count > 0 Then
                 Dim i As Integer = -1
                 For Each kindName As String In lists
                     i = i + 1
@@ -105,7 +104,7 @@ Public Class frmScreenShotKindSetting
 
     Private Sub btnUp_Click(sender As Object, e As EventArgs) Handles btnUp.Click, btnDown.Click
 
-        Dim isbtnUp As Boolean = CBool(sender Is Me.btnUp)
+        Dim isbtnUp As Boolean = sender Is Me.btnUp
 
         SpreadRow_UPandDown(Spreadsheet.Sheets(0), isbtnUp)
 
