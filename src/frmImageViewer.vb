@@ -2,7 +2,7 @@ Imports pelnodexModCommon
 Imports System.IO
 
 Public Class frmImageViewer
-	Friend mySet As New My.MySettings
+	Friend mySet As My.MySettings = My.Settings
 	Dim ScaleIdx As Integer = 100
 	Private imageController As CsImageController
 	Private WithEvents picController As PictureBoxDrawController

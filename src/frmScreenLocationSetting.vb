@@ -1,9 +1,9 @@
 Public Class frmScreenLocationSetting
 
     ''' <summary>
-    ''' A private settings instance; edits here reach disk only through its own Save.
+    ''' The shared settings; the edits reach them, and disk, only through 저장.
     ''' </summary>
-    ReadOnly ms As New My.MySettings
+    ReadOnly ms As My.MySettings = My.Settings
 
     Public Sub New()
         ' 디자이너에서 이 호출이 필요합니다.

@@ -29,7 +29,7 @@ Public Class frmScreenShot
             draw = New DrawGraphic(Me)
         End If
 
-        ms = New My.MySettings
+        ms = My.Settings
 
         '전체 멀티모니터 사이즈의 프레임 생성 (멀티모니터 스크린캡쳐용)
         Dim screens As Screen() = Screen.AllScreens

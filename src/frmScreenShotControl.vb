@@ -39,7 +39,7 @@ Public Class frmScreenShotControl
         ' characters of Ymd, so each year of the visit date gets its own table.
         CreateTables()
 
-        ms = New My.MySettings
+        ms = My.Settings
         si = New SelectedInfoModel
         Location = ms.location
         ReSizeForm(False)
@@ -215,8 +215,8 @@ Public Class frmScreenShotControl
         If e.Button = MouseButtons.Right Then
             Using fs As New frmScreenLocationSetting
                 fs.ShowDialog()
-                ' Reloads the settings to pick up what the dialog saved.
-                ms = New My.MySettings
+                ' The dialog saved through the same shared settings, so ms already holds its values.
+                ms = My.Settings
             End Using
         End If
     End Sub

@@ -65,12 +65,13 @@ Public Class MainFormTests
                             Mouse(ss, "MouseUp", 60, 150)
                         End Sub)
                 f.btnSet.PerformClick()
+                ' The main window's closing save keeps the area.
+                f.Close()
                 Dim s = Settings()
                 Assert.Equal(Screen.PrimaryScreen.Bounds.Size, full.Size)
                 ' Dragged up-right to down-left: the area still has its top left corner and a positive size.
                 Assert.Equal({60, 80, 40, 70}, {s.x, s.y, s.w, s.h})
                 Assert.True(s.isNewScreenshotSetting)
-                f.Close()
             End Sub)
     End Sub
 

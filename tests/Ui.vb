@@ -173,8 +173,10 @@ Module Ui
         CType(fld.GetValue(target), [Delegate])?.DynamicInvoke(args)
     End Sub
 
+    ''' <summary>The program's shared settings, read again as last saved.</summary>
     Function Settings() As seltaNix.My.MySettings
-        Return New seltaNix.My.MySettings
+        seltaNix.My.MySettings.Default.Reload()
+        Return seltaNix.My.MySettings.Default
     End Function
 
     Function TempDir() As String
